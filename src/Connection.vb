@@ -11,7 +11,7 @@ Class Connection
     Private svCon As MySqlConnection
     Public isConnected As Boolean
     Public Sub New()
-        svCon = ConnectionModule.MariaDBServerConnection("203.0.113.10", "3108", "root", "<db-password>",
+        svCon = ConnectionModule.MariaDBServerConnection(CpmServer(0), CpmServer(1), "root", "<db-password>",
                                                          5)
         ' False when the open failed; Execute and Select need it True because they read
         ' svCon.Database first.

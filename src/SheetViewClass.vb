@@ -2,12 +2,12 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 
 ''' <summary>
-''' Every member works on the sheet held by MainController.Instance.Sv.
+''' Every member works on the sheet held by MainController.Instance.Sheet.
 ''' </summary>
 Public MustInherit Class SheetViewClass
     Protected ReadOnly Property Sheet As SheetView
         Get
-            Return MainController.Instance.Sv
+            Return MainController.Instance.Sheet
         End Get
     End Property
 

@@ -250,7 +250,7 @@ Public Class frmSetup
 
     Private Sub btnSaveSuClientToServer_Click(sender As Object, e As EventArgs) Handles btnSaveSuClientToServer.Click
         Dim myServerCon As MySqlConnection = Nothing
-        If Not DbConLoad(myServerCon) Then Return
+        If Not ConnectionModule.DbConLoad(myServerCon) Then Return
         If modCommon.Msg($"{WKSREC(1).SangHo}({WKSREC(1).Yoyangno})의 환경설정을 서버에 저장하시겠습니까?", MessageBoxButtons.YesNo) = DialogResult.Yes Then
             Call SuClientServerUpload.SuClientSaveToServer(WKSREC(1).Yoyangno, Nothing)
         End If
@@ -359,7 +359,7 @@ Public Class frmSetup
     Private Sub MainFileDownLoad()
         Dim tmp As String
         Dim Con_CS As New MySqlConnection
-        If Not myConnection(Con_CS, "203.0.113.10", "3108", "root", "YOUR_DB_PASSWORD") Then
+        If Not myConnection(Con_CS, CpmServer(0), CpmServer(1), "root", "YOUR_DB_PASSWORD") Then
             ConClose(Con_CS)
             Msg("서버연결에 실패하였습니다.")
             Exit Sub
@@ -391,7 +391,7 @@ Public Class frmSetup
 
             DecompressFile_FromByte(fileBinaryData, targetFilePath)
 
-            System.IO.File.Copy(Application.StartupPath & "\pelnodexMain.exe", targetFilePath, True)
+            FileSetup(False, targetFilePath_updateLocation, targetFilePath)
 
 
             Call CreateShortcut(targetFilePath_updateLocation, shortcutFilePath)
