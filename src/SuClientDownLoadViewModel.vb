@@ -22,11 +22,11 @@ Public Class SuClientDownLoadViewModel
     End Sub
 
     ''' <summary>
-    ''' Stores the program folder's suClient.ini under the 요양기관기호 and computerName; with no
+    ''' Stores the program folder's SuClient.ini under the 요양기관기호 and computerName; with no
     ''' name it becomes the clinic's default entry (su_computer '').
     ''' </summary>
     Public Sub SuClientSaveToServer(computerName As String)
-        Dim iniText As String = File.ReadAllText(Path.Combine(Application.StartupPath, "suClient.ini"), System.Text.Encoding.GetEncoding(949))
+        Dim iniText As String = File.ReadAllText(Path.Combine(Application.StartupPath, "SuClient.ini"), System.Text.Encoding.GetEncoding(949))
         Using cmd As New MySqlCommand($"REPLACE cpm.suclient SET su_yoyangkiho = @kiho, su_computer = @computer, su_text = AES_ENCRYPT(@text, {CryptKey}), su_encrypt = '1'", con)
             cmd.Parameters.AddWithValue("@kiho", If(yoyangKiho, ""))
             cmd.Parameters.AddWithValue("@computer", If(computerName, ""))

@@ -51,7 +51,7 @@ Public Class SuClientServerUpload
     End Sub
 
     Public Shared Sub SuClientSaveToServer(yoyangKiho As String, Optional computerName As String = Nothing)
-        Dim suClientIniPath = Path.Combine(Application.StartupPath, "suClient.ini")
+        Dim suClientIniPath = Path.Combine(Application.StartupPath, "SuClient.ini")
 
         ' A missing settings file stops the upload before any connection is opened.
         If (File.Exists(suClientIniPath) = False) Then

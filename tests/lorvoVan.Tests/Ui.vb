@@ -73,6 +73,13 @@ Friend Module Ui
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' The SuClient.ini stored on the central server for that clinic and computer.
+    ''' </summary>
+    Friend Function Decrypted(kiho As String, computer As String) As String
+        Return CStr(Sql($"SELECT {SuClientDownLoadViewModel.Decrypt("su_text")} FROM cpm.suclient WHERE su_yoyangkiho = @p0 AND su_computer = @p1", kiho, computer))
+    End Function
+
     Friend Function Ini(section As String, key As String, Optional file As String = "SuClient.ini") As String
         Return pelnodexModCommon.IniFile_Read(IO.Path.Combine(Folder, file), section, key)
     End Function
