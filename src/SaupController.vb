@@ -42,6 +42,8 @@ Public Class SaupController
             .ColumnCount = 13
             .RowCount = 41
             .ColumnHeader.Cells(0, 0).Value = "명 칭"
+            .ColumnHeader.Cells.Get(0, 1).ColumnSpan = 12
+            .Columns(1).Label = "내 용"
             .FrozenColumnCount = 1
 
             DisplayChogiSetting()
