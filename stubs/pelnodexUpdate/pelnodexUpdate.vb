@@ -1,5 +1,6 @@
-' Stand-in for the maker's pelnodexUpdate.exe, started by frmSetup.AutoUpdate (with "A"): appends the time
-' and the arguments it was started with to pelnodexUpdate.log beside itself, then ends.
+' Stand-in for the maker's pelnodexUpdate.exe (started by frmSetup.AutoUpdate with "A") and, built again
+' as such, pelnodexInstall.exe (started by frmSetup.btnInstall_Click): appends the time and the arguments
+' it was started with to <its name>.log beside itself, then ends.
 
 Module Program
     Sub Main(args As String())
