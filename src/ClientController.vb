@@ -1226,73 +1226,14 @@ Public Class ClientController
 
         ' Keys 01 to 200 cover rows 0 to 199. Rows 200 to 249 are shown but never written.
         For i As Integer = 1 To 200
-            Dim j As Integer
-            Dim vCol As Integer, vLen As Integer
-
             ' For example, 1 becomes "01", 9 becomes "09" and 100 becomes "100". SetValue
             ' formats its keys the same way, so the two stay paired.
             Dim okey As String = Format(i, "00")
 
 
-            Dim vValues As String = ""
-            ' Column 0 holds the label and is never saved.
-            For j = 1 To Sheet.ColumnCount - 1
-                ' Save treats a locked cell as the end of the row's values. Locking a cell in
-                ' the middle of a row drops every column after it.
-                If Sheet.Cells(i - 1, j - 0).Locked = False Then
-                    vCol = Sheet.Cells.Get(i - 1, j).ColumnSpan
-
-                    ' Only unspanned cells (span 0 or 1) and cells spanning 12 or more columns
-                    ' give a value. Unlocked cells spanning 2 to 11 columns are skipped and
-                    ' add neither a value nor a separator.
-                    If vCol = 0 Or vCol = 1 Or vCol >= 12 Then
-                        ' A cell with no cell type is read as text, the same as a text cell.
-                        If Sheet.Cells(i - 1, j - 0).CellType Is Nothing Then
-                            vValues = vValues & TextValueGetting(i - 1, j)
-
-                        ElseIf Sheet.Cells(i - 1, j - 0).CellType.ToString = "TextCellType" Then
-                            vValues = vValues & TextValueGetting(i - 1, j)
-                        ElseIf Sheet.Cells(i - 1, j - 0).CellType.ToString = "CheckBoxCellType" Then
-                            vValues = vValues & CheckboxValueGetting(i - 1, j)
-                        ElseIf Sheet.Cells(i - 1, j - 0).CellType.ToString = "ComboBoxCellType" Then
-                            ' Key 10 is row 9, whose item data are two-character codes "00" to
-                            ' "07". It is the only row passed 2; every other combo is passed
-                            ' 1.
-                            vValues = vValues & ComboValueGetting(i - 1, j, IIf(i = 10, 2, 1))
-                        Else
-                            vValues = vValues & TextValueGetting(i - 1, j)
-                        End If
-
-                        ' A cell spanning 12 or more columns is taken as the row's last value.
-                        ' The loop ends without adding a comma after it.
-                        If vCol >= 12 Then
-                            Exit For
-                        Else
-                            ' A separator is added only once vValues is non-empty. Empty
-                            ' values before the first non-empty one therefore leave no
-                            ' placeholder in the saved string.
-                            If vValues <> "" Then
-                                vValues = vValues & ","
-                            End If
-                        End If
-                    End If
-                Else
-                    ' A locked cell ends the row. With values A, B and C in columns 1 to 3 and
-                    ' a locked cell at column 4, the string grows A, → A,B, → A,B,C, and the
-                    ' trailing comma is then trimmed to A,B,C.
-                    If vValues = "" Then
-                        ' When column 1 is already locked, nothing has been collected, so the
-                        ' key is written with an empty value.
-                        Exit For
-                    Else
-                        ' Only the last character is dropped, which here is always the
-                        ' separator added after the previous value.
-                        vLen = Len(vValues) - 1
-                        vValues = Mid(vValues, 1, vLen)
-                        Exit For
-                    End If
-                End If
-            Next
+            ' Key 10 is row 9, whose item data are two-character codes "00" to "07". It is
+            ' the only row passed 2; every other combo is passed 1.
+            Dim vValues As String = RowValues(i - 1, IIf(i = 10, 2, 1))
 
             Dim stPositionFile As String = filePath
             ' Each key is written as soon as its row is built, including empty values. A
@@ -1418,26 +1359,7 @@ Public Class ClientController
                 stVal(0) = stText
             End If
 
-            For col As Integer = 1 To stVal.Count
-                ' The sheet has columns 0 to 13 only. Any fields after the thirteenth are
-                ' ignored.
-                If col = 14 Then Exit For
-
-                ' The cell type built by Display decides how each field is applied. A cell
-                ' with no type is treated as text, the same as Save does.
-                If Sheet.Cells(i - 1, col).CellType Is Nothing Then
-                    TextValueSetting(i - 1, col, stVal(col - 1))
-                ElseIf Sheet.Cells(i - 1, col).CellType.ToString = "TextCellType" Then
-                    TextValueSetting(i - 1, col, stVal(col - 1))
-                ElseIf Sheet.Cells(i - 1, col).CellType.ToString = "CheckBoxCellType" Then
-                    CheckboxValueSetting(i - 1, col, stVal(col - 1))
-                ElseIf Sheet.Cells(i - 1, col).CellType.ToString = "ComboBoxCellType" Then
-                    ComboValueSetting(i - 1, col, stVal(col - 1))
-                Else
-                    TextValueSetting(i - 1, col, stVal(col - 1))
-
-                End If
-            Next
+            SpreadValues(i - 1, stVal)
 
         Next
 

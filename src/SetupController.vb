@@ -4,7 +4,7 @@ Namespace Global.cspModCommon.JobCommon
     ''' <summary>
     ''' Reads and writes the grid from and to the setup table of the hospital DB (cs2002). Row r is
     ''' su_no r in three digits; row 0, the header row, holds no setting. A row's value is built and
-    ''' spread as ClientController.Save and SetValue do; an image is kept as its JPEG bytes in base64.
+    ''' spread as ClientController.Save and SetValue do (SheetViewClass.RowValues and SpreadValues).
     ''' </summary>
     Public Class SetupController
         Inherits lorvoVan.SheetViewClass
@@ -20,16 +20,7 @@ Namespace Global.cspModCommon.JobCommon
                 Dim row As Integer = CInt(su.Key)
                 If row < 1 OrElse row >= Sheet.RowCount Then Continue For
 
-                Dim stVal() As String = Split(su.Value, ",")
-                For col As Integer = 1 To Math.Min(stVal.Count, Sheet.ColumnCount - 1)
-                    Select Case Sheet.Cells(row, col).CellType?.ToString
-                        Case "CheckBoxCellType" : CheckboxValueSetting(row, col, stVal(col - 1))
-                        Case "ComboBoxCellType" : ComboValueSetting(row, col, stVal(col - 1))
-                        Case "ImageCellType"
-                            If stVal(col - 1) <> "" Then Sheet.Cells(row, col).Value = Image.FromStream(New IO.MemoryStream(Convert.FromBase64String(stVal(col - 1))))
-                        Case Else : TextValueSetting(row, col, stVal(col - 1))
-                    End Select
-                Next
+                SpreadValues(row, Split(su.Value, ","))
             Next
             Return True
         End Function
@@ -43,7 +34,7 @@ Namespace Global.cspModCommon.JobCommon
 
             For row As Integer = 1 To Sheet.RowCount - 1
                 Dim suNo As String = Format(row, "000")
-                Dim value As String = RowValue(row)
+                Dim value As String = RowValues(row)
                 Dim old As String = Nothing
                 stored.TryGetValue(suNo, old)
                 If If(old, "") = value Then Continue For
@@ -56,43 +47,6 @@ Namespace Global.cspModCommon.JobCommon
                 End Using
             Next
             Return True
-        End Function
-
-        ''' <summary>
-        ''' The row's values joined by commas: a locked cell ends the row, a cell spanning 2 to 11
-        ''' columns gives nothing and one spanning 12 or more is the last value.
-        ''' </summary>
-        Private Function RowValue(row As Integer) As String
-            Dim vValues As String = ""
-            For col As Integer = 1 To Sheet.ColumnCount - 1
-                If Sheet.Cells(row, col).Locked Then
-                    If vValues <> "" Then vValues = Mid(vValues, 1, Len(vValues) - 1)
-                    Exit For
-                End If
-
-                Dim vCol As Integer = Sheet.Cells.Get(row, col).ColumnSpan
-                If vCol = 0 Or vCol = 1 Or vCol >= 12 Then
-                    Select Case Sheet.Cells(row, col).CellType?.ToString
-                        Case "CheckBoxCellType" : vValues &= CheckboxValueGetting(row, col)
-                        Case "ComboBoxCellType" : vValues &= ComboValueGetting(row, col)
-                        Case "ImageCellType" : vValues &= ImageValueGetting(row, col)
-                        Case Else : vValues &= TextValueGetting(row, col)
-                    End Select
-
-                    If vCol >= 12 Then Exit For
-                    If vValues <> "" Then vValues &= ","
-                End If
-            Next
-            Return vValues
-        End Function
-
-        Private Function ImageValueGetting(row As Integer, col As Integer) As String
-            Dim img As Image = TryCast(Sheet.Cells(row, col).Value, Image)
-            If img Is Nothing Then Return ""
-            Using ms As New IO.MemoryStream
-                img.Save(ms, Imaging.ImageFormat.Jpeg)
-                Return Convert.ToBase64String(ms.ToArray)
-            End Using
         End Function
 
         ''' <summary>

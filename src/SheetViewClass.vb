@@ -122,4 +122,117 @@ Public MustInherit Class SheetViewClass
         ' An empty cell or any value other than True gives "N".
         CheckboxValueGetting = If(CStr(Sheet.Cells(Row, Col).Value) = "True", "Y", "N")
     End Function
+
+    ''' <summary>
+    ''' A row's values from column 1 on, joined by commas as a settings key holds them. An empty
+    ''' combo gives SpaceCnt spaces.
+    ''' </summary>
+    Protected Function RowValues(Row As Integer, Optional SpaceCnt As Integer = 1) As String
+        Dim j As Integer
+        Dim vCol As Integer, vLen As Integer
+
+        Dim vValues As String = ""
+        ' Column 0 holds the label and is never saved.
+        For j = 1 To Sheet.ColumnCount - 1
+            ' Save treats a locked cell as the end of the row's values. Locking a cell in
+            ' the middle of a row drops every column after it.
+            If Sheet.Cells(Row, j).Locked = False Then
+                vCol = Sheet.Cells.Get(Row, j).ColumnSpan
+
+                ' Only unspanned cells (span 0 or 1) and cells spanning 12 or more columns
+                ' give a value. Unlocked cells spanning 2 to 11 columns are skipped and
+                ' add neither a value nor a separator.
+                If vCol = 0 Or vCol = 1 Or vCol >= 12 Then
+                    ' A cell with no cell type is read as text, the same as a text cell.
+                    If Sheet.Cells(Row, j).CellType Is Nothing Then
+                        vValues = vValues & TextValueGetting(Row, j)
+
+                    ElseIf Sheet.Cells(Row, j).CellType.ToString = "TextCellType" Then
+                        vValues = vValues & TextValueGetting(Row, j)
+                    ElseIf Sheet.Cells(Row, j).CellType.ToString = "CheckBoxCellType" Then
+                        vValues = vValues & CheckboxValueGetting(Row, j)
+                    ElseIf Sheet.Cells(Row, j).CellType.ToString = "ComboBoxCellType" Then
+                        vValues = vValues & ComboValueGetting(Row, j, SpaceCnt)
+                    ElseIf Sheet.Cells(Row, j).CellType.ToString = "ImageCellType" Then
+                        vValues = vValues & ImageValueGetting(Row, j)
+                    Else
+                        vValues = vValues & TextValueGetting(Row, j)
+                    End If
+
+                    ' A cell spanning 12 or more columns is taken as the row's last value.
+                    ' The loop ends without adding a comma after it.
+                    If vCol >= 12 Then
+                        Exit For
+                    Else
+                        ' A separator is added only once vValues is non-empty. Empty
+                        ' values before the first non-empty one therefore leave no
+                        ' placeholder in the saved string.
+                        If vValues <> "" Then
+                            vValues = vValues & ","
+                        End If
+                    End If
+                End If
+            Else
+                ' A locked cell ends the row. With values A, B and C in columns 1 to 3 and
+                ' a locked cell at column 4, the string grows A, → A,B, → A,B,C, and the
+                ' trailing comma is then trimmed to A,B,C.
+                If vValues = "" Then
+                    ' When column 1 is already locked, nothing has been collected, so the
+                    ' key is written with an empty value.
+                    Exit For
+                Else
+                    ' Only the last character is dropped, which here is always the
+                    ' separator added after the previous value.
+                    vLen = Len(vValues) - 1
+                    vValues = Mid(vValues, 1, vLen)
+                    Exit For
+                End If
+            End If
+        Next
+        Return vValues
+    End Function
+
+    ''' <summary>
+    ''' Spreads a key's fields over the row's cells from column 1 on, each by its cell type.
+    ''' </summary>
+    Protected Sub SpreadValues(Row As Integer, stVal() As String)
+        For col As Integer = 1 To stVal.Count
+            ' The sheet has columns 0 to ColumnCount - 1 only (0 to 13 on Client Setup). Any
+            ' fields past its last column are ignored.
+            If col = Sheet.ColumnCount Then Exit For
+
+            ' The cell type built by Display decides how each field is applied. A cell
+            ' with no type is treated as text, the same as Save does.
+            If Sheet.Cells(Row, col).CellType Is Nothing Then
+                TextValueSetting(Row, col, stVal(col - 1))
+            ElseIf Sheet.Cells(Row, col).CellType.ToString = "TextCellType" Then
+                TextValueSetting(Row, col, stVal(col - 1))
+            ElseIf Sheet.Cells(Row, col).CellType.ToString = "CheckBoxCellType" Then
+                CheckboxValueSetting(Row, col, stVal(col - 1))
+            ElseIf Sheet.Cells(Row, col).CellType.ToString = "ComboBoxCellType" Then
+                ComboValueSetting(Row, col, stVal(col - 1))
+            ElseIf Sheet.Cells(Row, col).CellType.ToString = "ImageCellType" Then
+                ImageValueSetting(Row, col, stVal(col - 1))
+            Else
+                TextValueSetting(Row, col, stVal(col - 1))
+
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' An image is kept as its JPEG bytes in base64; an empty cell gives "".
+    ''' </summary>
+    Protected Function ImageValueGetting(Row As Integer, Col As Integer) As String
+        Dim img As Image = TryCast(Sheet.Cells(Row, Col).Value, Image)
+        If img Is Nothing Then Return ""
+        Using ms As New IO.MemoryStream
+            img.Save(ms, Imaging.ImageFormat.Jpeg)
+            Return Convert.ToBase64String(ms.ToArray)
+        End Using
+    End Function
+
+    Protected Sub ImageValueSetting(Row As Integer, Col As Integer, Value As String)
+        If Value <> "" Then Sheet.Cells(Row, Col).Value = Image.FromStream(New IO.MemoryStream(Convert.FromBase64String(Value)))
+    End Sub
 End Class
