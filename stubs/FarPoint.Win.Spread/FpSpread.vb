@@ -459,6 +459,11 @@ Namespace FarPoint.Win.Spread
             Return IsGridKey(keyData And Keys.KeyCode) OrElse MyBase.IsInputKey(keyData)
         End Function
 
+        ''' <summary>A typed character begins the edit of the active cell, not a button's mnemonic.</summary>
+        Protected Overrides Function IsInputChar(charCode As Char) As Boolean
+            Return Not Char.IsControl(charCode) OrElse MyBase.IsInputChar(charCode)
+        End Function
+
         ''' <summary>Keys that end the text editor or the combo list.</summary>
         Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
             Dim k = keyData And Keys.KeyCode, plain = (keyData And Keys.Modifiers) = Keys.None
