@@ -1169,9 +1169,8 @@ Public Class ClientController
                     Me.RowHeightFit(i)
 
 
-                    ' Every row from 155 to 249 gets a column 1 span after its own setup. This
-                    ' includes row 155 built above, and any row added later in that range.
-                    If i > 154 Then
+                    ' Every row after 155, the last one built above, gets a column 1 span.
+                    If i > 155 Then
                         Me.AddSpan(i, 1, False, 1)
                     End If
 
@@ -1202,9 +1201,9 @@ Public Class ClientController
     Private Sub SetSheetFont()
         ' The font is applied to column 0 of every row that exists when this runs, so it must
         ' be called after the row count is final.
-        Using newFont As New System.Drawing.Font("굴림체", 9)
-            Sheet.Cells(0, 0, Sheet.RowCount - 1, 0).Font = newFont
-        End Using
+        ' The cells keep the font for drawing, so it is not disposed here.
+        Dim newFont As New System.Drawing.Font("굴림체", 9)
+        Sheet.Cells(0, 0, Sheet.RowCount - 1, 0).Font = newFont
     End Sub
 
 
@@ -1237,8 +1236,8 @@ Public Class ClientController
 
             Dim stPositionFile As String = filePath
             ' Each key is written as soon as its row is built, including empty values. A
-            ' failure partway leaves the keys written so far in the file.
-            WritePrivateProfileString(strCode, okey, vValues, stPositionFile)
+            ' failed write ends Save with False, keeping the sheet; the keys written so far stay.
+            If WritePrivateProfileString(strCode, okey, vValues, stPositionFile) = 0 Then Return False
 
         Next
 
@@ -1251,8 +1250,7 @@ Public Class ClientController
 
         ' Clearing the sheet means a second Save returns False until Display rebuilds it.
         Sheet.RowCount = 0 ' 행 수 초기화
-        ' Every path that reaches here returns True. Failed INI writes do not change the
-        ' result.
+        ' Every key was written.
         Return True     ' 저장 성공
     End Function
 

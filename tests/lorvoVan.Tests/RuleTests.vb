@@ -40,12 +40,13 @@ Public Class ClientRuleTests
 
     <Fact>
     Public Sub ACellSpanning12OrMoreIsTheLastValueAndOneSpanning2To11GivesNothing()
-        ' Spans: row 0 column 1 over 13 columns, row 100 column 2 over 12, row 99 column 5 over 9.
-        Shown("01=C:\data,ZZ", "101=Y,memo,XX", "100=Y,1,2,PRN,hidden")
+        ' Spans: row 0 column 1 over 13 columns, row 100 column 2 over 12, rows 99 and 155 column 5 over 9.
+        Shown("01=C:\data,ZZ", "101=Y,memo,XX", "100=Y,1,2,PRN,hidden", "156=Y,0,2,PRN")
         ClientController.Instance.Save()
         Assert.Equal("C:\data", Saved("01"))
         Assert.Equal("Y,memo", Saved("101"))
         Assert.Equal("Y,1,2,PRN,,,,,,,,,", Saved("100"))
+        Assert.Equal("Y,0,2,PRN,,,,,,,,,", Saved("156"))
     End Sub
 
     <Fact>
