@@ -46,12 +46,13 @@ Public Class frmSetupFind
             Else
                 intDir = 1
             End If
+            ' The pattern characters [, ?, # and * in the typed text are matched as themselves.
+            strData = Replace(Replace(Replace(Replace(strData, "[", "[[]"), "?", "[?]"), "#", "[#]"), "*", "[*]")
 
             With sprObj.ActiveSheet
                 If intDir = 0 Then
                     For lngRow = Row + 1 To lngEndRows
-                        ' Both sides are upper-cased so the match ignores case. The characters ?,
-                        ' # and [ in the typed text still act as Like pattern characters.
+                        ' Both sides are upper-cased so the match ignores case.
                         If UCase(Trim(.Cells(lngRow, Col).Text)) Like "*" & UCase(strData) & "*" Then
                             Row = lngRow
                             blnFound = True
@@ -59,7 +60,7 @@ Public Class frmSetupFind
                         End If
                     Next lngRow
                 Else
-                    For lngRow = Row - 1 To 1 Step -1
+                    For lngRow = Row - 1 To 0 Step -1
                         If UCase(Trim(.Cells(lngRow, Col).Text)) Like "*" & UCase(strData) & "*" Then
                             Row = lngRow
                             blnFound = True

@@ -119,6 +119,8 @@ Public Class SetupFormRuleTests
         Assert.Equal(6, found("ftp", True))
         Assert.Equal(5, found("ftp", False))
         Assert.Equal(5, found("no such label", True))
+        Assert.Equal(0, found("데이터디렉", False))
+        Assert.Equal(0, found("[2024", True))
         find.Close()
         form.Close()
     End Sub
