@@ -61,9 +61,7 @@ Public Class SaupController
             .Cells.Get(39, 0).Value = "병원로고 (오른쪽 클릭: 등록)"
             .Cells.Get(40, 0).Value = "병원직인 (오른쪽 클릭: 등록)"
             For ix = 39 To 40
-                Using img As New ImageCellType
-                    .Cells.Get(ix, 1).CellType = img
-                End Using
+                .Cells.Get(ix, 1).CellType = New ImageCellType
                 AddSpan(ix, 2, True, 1)
             Next
         End With

@@ -41,11 +41,11 @@ Public Class ServerController
     ''' characters.
     ''' </summary>
     Private Sub SetSheetFont()
-        Using font As New Font("굴림체", 9)
-            ' The range covers the whole name column from row 0 down to the last row, so rows
-            ' added later by raising RowCount get the font on the next Display.
-            Sheet.Cells(0, 0, Sheet.RowCount - 1, 0).Font = font
-        End Using
+        ' The cells keep the font for drawing, so it is not disposed here.
+        Dim font As New Font("굴림체", 9)
+        ' The range covers the whole name column from row 0 down to the last row, so rows
+        ' added later by raising RowCount get the font on the next Display.
+        Sheet.Cells(0, 0, Sheet.RowCount - 1, 0).Font = font
     End Sub
 
     ''' <summary>
@@ -740,7 +740,7 @@ Public Class ServerController
                                       "    1.통합여부" + vbCrLf +
                                       "    2.적용일자"
             ComboBoxCellADD(95, 1, New String() {"T.   양,한방통합", "H.   양방+한방+전체", "N.   양,한방 별도"}, New String() {"T", "H", "N"}, 100)
-            TextBoxCellADD(132, 2, False, False, String.Empty, 1)
+            TextBoxCellADD(95, 2, False, False, String.Empty, 1)
             AddSpan(95, 3, True, 1)
 
             .Cells.Get(96, 0).Value = "처치기록지입력시 오더적용(Y/N)"

@@ -29,14 +29,13 @@ Public MustInherit Class SheetViewClass
         Sheet.Columns.Get(0, Sheet.ColumnCount - 1).VerticalAlignment = CellVerticalAlignment.Center
         Sheet.Rows.Get(-1).Height = 40
 
+        ' The cells keep their cell types, so these are not disposed.
         For R = 0 To Sheet.RowCount - 1
-            Using captionCell As New TextCellType : captionCell.Multiline = True : captionCell.WordWrap = True
-                Sheet.Cells.Get(R, 0).CellType = captionCell
-            End Using
+            Dim captionCell As New TextCellType : captionCell.Multiline = True : captionCell.WordWrap = True
+            Sheet.Cells.Get(R, 0).CellType = captionCell
 
-            Using valueCell As New TextCellType : valueCell.WordWrap = True
-                Sheet.Cells.Get(R, 1, R, Sheet.ColumnCount - 1).CellType = valueCell
-            End Using
+            Dim valueCell As New TextCellType : valueCell.WordWrap = True
+            Sheet.Cells.Get(R, 1, R, Sheet.ColumnCount - 1).CellType = valueCell
         Next
     End Sub
 

@@ -10,7 +10,7 @@ Namespace FarPoint.Win.Spread.CellType
             Return Me.GetType().Name
         End Function
 
-        ''' <summary>Nothing to release: cells keep using the type after the caller's Using block.</summary>
+        ''' <summary>Nothing to release: cells keep using the type after a caller disposes it.</summary>
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class

@@ -186,7 +186,7 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        ''' <summary>Keeps a copy: callers dispose the font they pass.</summary>
+        ''' <summary>Keeps a copy, so a caller may dispose the font it passes.</summary>
         Public Property Font As Font
             Get
                 Return store.FontAt(r1, c1)
