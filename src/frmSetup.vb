@@ -279,7 +279,7 @@ Public Class frmSetup
                     Dim fn As String = OpenDlg.FileName
                     If System.IO.File.Exists(fn) = True Then
                         Dim lFileStream As New System.IO.FileStream(fn, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                        lImage = System.Drawing.Image.FromStream(lFileStream)
+                        lImage = New Bitmap(System.Drawing.Image.FromStream(lFileStream)) ' a copy that outlives the closed stream
                         lFileStream.Close()
                     End If
 
@@ -369,7 +369,7 @@ Public Class frmSetup
         tmp = " SELECT ef_file, ef_lastwritetime, ef_path, ef_version FROM eclickfiles 
              WHERE ef_filename = 'pelnodexMain.exe' ORDER BY ef_version desc LIMIT 1 "
         Dim dt As DataTable = My_SELECT(Con_CS, tmp, "cpm")
-        If dt.Rows.Count = 0 Then Exit Sub
+        If dt.Rows.Count = 0 Then ConClose(Con_CS) : Exit Sub
 
         Dim fileBinaryData As Byte() = dt.Rows(0)("ef_file")
 
@@ -391,7 +391,8 @@ Public Class frmSetup
 
             DecompressFile_FromByte(fileBinaryData, targetFilePath)
 
-            FileSetup(False, targetFilePath_updateLocation, targetFilePath)
+            ' With no ef_path the unpacked file already stands where the shortcut points.
+            If targetFilePath_updateLocation <> targetFilePath Then FileSetup(False, targetFilePath_updateLocation, targetFilePath)
 
 
             Call CreateShortcut(targetFilePath_updateLocation, shortcutFilePath)
@@ -450,6 +451,7 @@ Retry:
                 System.Threading.Thread.Sleep(100)
                 GoTo Retry
             End If
+            Throw
         End Try
 
         Return True

@@ -193,6 +193,19 @@ Public Class FrmSetupTests
         Dim target = Folder & "\Main\pelnodexMain.exe"
         Assert.Contains("TargetPath=" & target, File.ReadAllText(link))
         Assert.Equal(program, File.ReadAllBytes(target))
+
+        ' With no ef_path the link names the unpacked file; a folder that can't be made is no success.
+        Dim main = Path.Combine(Folder, "pelnodexMain.exe"), blocked = Path.Combine(Folder, "Blocked")
+        Sql("INSERT cpm.eclickfiles VALUES ('pelnodexMain.exe', '3', @p0, NOW(), '')", packed.ToArray())
+        File.Delete(link) : File.Delete(main)
+        Assert.Equal({"바로가기가 생성되었습니다."}, Answering(DialogResult.OK, Sub() form.btnShortCut.PerformClick()))
+        Assert.Contains("TargetPath=" & Folder & "\pelnodexMain.exe", File.ReadAllText(link))
+        Assert.Equal(program, File.ReadAllBytes(main))
+        Sql("INSERT cpm.eclickfiles VALUES ('pelnodexMain.exe', '4', @p0, NOW(), '\\Blocked')", packed.ToArray())
+        File.Delete(link) : File.Delete(main) : File.WriteAllText(blocked, "")
+        Assert.NotEqual({"바로가기가 생성되었습니다."}, Answering(DialogResult.OK, Sub() form.btnShortCut.PerformClick()))
+        Assert.False(File.Exists(link))
+        File.Delete(blocked)
         form.Close()
     End Sub
 
