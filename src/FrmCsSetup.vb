@@ -116,7 +116,7 @@ Public Class FrmCsSetup
                                               Me.SqlStr(Me.YoyangKiho),
                                               Me.SqlStr(Me.ComputerName))
             Dim dt As DataTable = Await dbConnection.Select(sql, "cpm")
-            If dt.Rows.Count = 0 Then Return False
+            If dt.Rows.Count = 0 Then dbConnection.Dispose() : Return False
 
             Me.CreateSuClientFile(CStr(dt.Rows(0)("su_text")))
             ClientController.Instance.SetValue()
@@ -172,16 +172,20 @@ Public Class FrmCsSetup
     End Sub
 
     Private Async Function Progress(progressKind As Kind) As Task(Of Boolean)
+        ' A load or save still awaiting the database keeps its flag and file.
+        If Me.isRunning Then Return False
         Dim rtn As Boolean = False
-        Select Case progressKind
-            Case Kind.Save : rtn = Await Me.Save()
-            Case Else
-                rtn = Await Me.Display()
-                If (rtn = False) Then MsgBox("해당 요양기관 혹은 컴퓨터 정보가 존재하지 않습니다.")
-        End Select
-
-        Me.isRunning = False
-        Me.FileDelete()
+        Try
+            Select Case progressKind
+                Case Kind.Save : rtn = Await Me.Save()
+                Case Else
+                    rtn = Await Me.Display()
+                    If (rtn = False) Then MsgBox("해당 요양기관 혹은 컴퓨터 정보가 존재하지 않습니다.")
+            End Select
+        Finally
+            Me.isRunning = False
+            Me.FileDelete()
+        End Try
 
         Return rtn
     End Function

@@ -15,6 +15,16 @@ Public Class FrmCsSetupTests
         WaitFor(Function() CStr(sheet.Cells(3, 1).Value) = "병원db")
         Assert.Equal(New Object() {"127.0.0.1", "병원db"}, {sheet.Cells(1, 1).Value, sheet.Cells(3, 1).Value})
 
+        ' 조회 again while the first is still awaiting the database: no false "not found".
+        Dim file = IO.Path.Combine(Folder, "temp", "SuClient.ini")
+        WaitFor(Function() Not IO.File.Exists(file))
+        Assert.Empty(Answering(DialogResult.OK, Sub()
+                                                   form.btnSearch.PerformClick()
+                                                   form.btnSearch.PerformClick()
+                                                   WaitFor(Function() CStr(sheet.Cells(3, 1).Value) = "병원db" AndAlso Not IO.File.Exists(file))
+                                               End Sub))
+        Assert.Equal("병원db", sheet.Cells(3, 1).Value)
+
         sheet.Cells(3, 1).Value = "cs2099"
         form.btnSave.PerformClick()
         WaitFor(Function() Decrypted("99999999", "PC-01").Contains("04=cs2099"))
