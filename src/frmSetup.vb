@@ -71,9 +71,7 @@ Public Class frmSetup
     End Sub
 
     Private Sub cmbKwamok_KeyDown(eventSender As Object, eventArgs As KeyEventArgs) Handles cmbKwamok.KeyDown
-        Dim KeyCode As Short = eventArgs.KeyCode
-        Dim Shift As Short = eventArgs.KeyData \ &H10000
-        If KeyCode = 13 Then
+        If eventArgs.KeyCode = Keys.Enter Then
 
             MainController.Instance.Kwamok = GetKwamok()
             Select Case MainController.Instance.Kind
@@ -211,9 +209,8 @@ Public Class frmSetup
 
     Public Function IniFile_Read(ByVal iniFile As String, ByVal iniSec As String, ByVal iniCode As String) As String
         Dim sb As New Text.StringBuilder(255)
-        Dim dummy As String = ""
 
-        GetPrivateProfileString(iniSec, iniCode, dummy, sb, 255, iniFile)
+        GetPrivateProfileString(iniSec, iniCode, "", sb, 255, iniFile)
         IniFile_Read = sb.ToString
     End Function
 
@@ -425,29 +422,29 @@ Public Class frmSetup
 #End Region
 
     Friend Function FileSetup(CopyOnlyMainFileExists As Boolean, MainPath As String, UpFilePath As String) As Boolean
-        Dim iii As Integer = -1
+        Dim attempt As Integer = -1
 
         If CopyOnlyMainFileExists Then
             If File.Exists(MainPath) = False Then Return False
         End If
 
 Retry:
-        iii += 1
+        attempt += 1
         Try
-            Dim directoryY As String = Path.GetDirectoryName(MainPath)
-            If Directory.Exists(directoryY) = False Then
-                Directory.CreateDirectory(directoryY)
+            Dim mainFolder As String = Path.GetDirectoryName(MainPath)
+            If Directory.Exists(mainFolder) = False Then
+                Directory.CreateDirectory(mainFolder)
             End If
 
             If File.Exists(UpFilePath) Then
-                If iii > 0 Then
+                If attempt > 0 Then
                     GotoDeletedFiles(MainPath)
                 End If
                 System.IO.File.Copy(UpFilePath, MainPath, True) '원격지에서는 복사가 문제 발생 됨 BackUp 없이 바로 복사
             End If
 
         Catch ex As Exception
-            If iii < 7 Then
+            If attempt < 7 Then
                 System.Threading.Thread.Sleep(100)
                 GoTo Retry
             End If
@@ -462,8 +459,8 @@ Retry:
             If File.Exists(FilePath) Then
                 Dim tmp() = Split(FilePath, "\")
                 Dim filename As String = tmp(UBound(tmp))
-                Dim ChangePathC As String = Application.StartupPath & "\DeletedFiles\" & filename & Format(Date.Now, "yyyyMMddHHmmssfff")
-                File.Move(FilePath, ChangePathC)
+                Dim deletedPath As String = Application.StartupPath & "\DeletedFiles\" & filename & Format(Date.Now, "yyyyMMddHHmmssfff")
+                File.Move(FilePath, deletedPath)
             End If
         Catch ex As Exception
             Return False
