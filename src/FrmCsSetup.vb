@@ -41,13 +41,9 @@ Public Class FrmCsSetup
     End Sub
 
     Private Function GetIniText() As String
-        Dim rtnIniString As String = Nothing
         Using sr As StreamReader = New StreamReader(Me.filePath, System.Text.Encoding.GetEncoding(949))
-            rtnIniString = sr.ReadToEnd
-            sr.Close()
-            sr.Dispose()
+            Return sr.ReadToEnd
         End Using
-        Return rtnIniString
     End Function
 
     Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
@@ -57,10 +53,8 @@ Public Class FrmCsSetup
     Private Sub CreateSuClientFile(suText As String)
         If Trim(suText) <> "" Then
             Using fs As FileStream = File.Create(Me.filePath)
-                Dim enc03 = System.Text.Encoding.GetEncoding(949)
-                Dim bt() As Byte = enc03.GetBytes(suText)
-                Dim l As Integer = bt.Count
-                fs.Write(bt, 0, l)
+                Dim bt() As Byte = System.Text.Encoding.GetEncoding(949).GetBytes(suText)
+                fs.Write(bt, 0, bt.Length)
             End Using
         End If
 
@@ -97,7 +91,7 @@ Public Class FrmCsSetup
 
 
     Private Async Sub FrmCsSetup_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
-        Dim t = Await Me.Progress(Kind.Display)
+        Await Me.Progress(Kind.Display)
     End Sub
 
     Public Async Function Display() As Task(Of Boolean)
@@ -163,12 +157,12 @@ Public Class FrmCsSetup
 
 
     Private Async Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
-        Dim t = Await Me.Progress(Kind.Display)
+        Await Me.Progress(Kind.Display)
     End Sub
 
 
     Private Async Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        Dim t = Await Me.Progress(Kind.Save)
+        Await Me.Progress(Kind.Save)
     End Sub
 
     Private Async Function Progress(progressKind As Kind) As Task(Of Boolean)
