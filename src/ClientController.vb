@@ -1227,17 +1227,16 @@ Public Class ClientController
         For i As Integer = 1 To 200
             ' For example, 1 becomes "01", 9 becomes "09" and 100 becomes "100". SetValue
             ' formats its keys the same way, so the two stay paired.
-            Dim okey As String = Format(i, "00")
+            Dim iniKey As String = Format(i, "00")
 
 
             ' Key 10 is row 9, whose item data are two-character codes "00" to "07". It is
             ' the only row passed 2; every other combo is passed 1.
             Dim vValues As String = RowValues(i - 1, IIf(i = 10, 2, 1))
 
-            Dim stPositionFile As String = filePath
             ' Each key is written as soon as its row is built, including empty values. A
             ' failed write ends Save with False, keeping the sheet; the keys written so far stay.
-            If WritePrivateProfileString(strCode, okey, vValues, stPositionFile) = 0 Then Return False
+            If WritePrivateProfileString(strCode, iniKey, vValues, filePath) = 0 Then Return False
 
         Next
 
@@ -1372,9 +1371,8 @@ Public Class ClientController
         ' The read buffer holds 255 characters including the terminator. Values longer than
         ' 254 characters are cut short, and the next Save writes the shortened value back.
         Dim strTmp As New System.Text.StringBuilder(255)
-        Dim strDefault As String = ""
         ' ＜환경파일Get처리＞
-        GetPrivateProfileString(iniSec, iniCode, strDefault, strTmp, 255, iniFile)
+        GetPrivateProfileString(iniSec, iniCode, "", strTmp, 255, iniFile)
 
         ' When the key or file is missing, the result is the empty default.
         Return strTmp.ToString

@@ -37,7 +37,6 @@ Class Connection
                 Await svCon.ChangeDataBaseAsync(DBNm)
             End If
             Await cmd.ExecuteNonQueryAsync
-            cmd.Dispose()
         End Using
     End Function
 
